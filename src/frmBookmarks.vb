@@ -172,7 +172,7 @@ Public Class frmBookmarks
     Private Sub makefilechanges()
         ' This overwrites the whole file each time. curbm.base must end with a path separator,
         ' because the folder is joined by plain concatenation.
-        Using writer As Xml.XmlWriter = Xml.XmlWriter.Create(curbm.base + "User_data\Bookmark.xml")
+        Using writer As Xml.XmlWriter = Xml.XmlWriter.Create(curbm.base + "User_data/Bookmark.xml")
 
 
             writer.WriteStartDocument()

@@ -38,7 +38,7 @@ Public Class frmCatalog
             pcbBook(i) = New PictureBox
             ' Image.FromFile throws if the cover file is missing, which stops the form's
             ' constructor.
-            pcbBook(i).BackgroundImage = Image.FromFile("C:\Zalnovel\Content\" + book(i).booklogo)
+            pcbBook(i).BackgroundImage = Image.FromFile(My.Settings.InstallFolder & "Content/" + book(i).booklogo)
             pcbBook(i).BackgroundImageLayout = ImageLayout.Stretch
             pcbBook(i).Height = 160
             pcbBook(i).Width = 128
@@ -130,14 +130,14 @@ Public Class frmCatalog
         Dim bookno As String = sender.Tag
         ' Any error from Process.Start ends in the same message, including a missing PDF file.
         On Error GoTo notfound
-        System.Diagnostics.Process.Start("C:\Zalnovel\Content\" + bookno + ".pdf")
+        System.Diagnostics.Process.Start(My.Settings.InstallFolder & "Content/" + bookno + ".pdf")
         Exit Sub
 notfound:
         MsgBox("Please install a pdf reader and retry")
     End Sub
     Private Sub readbook(ByVal sender As Object, ByVal e As EventArgs)
         curbook = CType(sender, Button).Tag
-        curbookurl = "C:\Zalnovel\Content\" + curbook + "\"
+        curbookurl = My.Settings.InstallFolder & "Content/" + curbook + "/"
         ' A book folder without version.txt is treated as made for an older version and is not
         ' opened.
         If Not My.Computer.FileSystem.FileExists(curbookurl + "version.txt") Then

@@ -26,12 +26,12 @@ Partial Class frmReader
         Dim resources As System.ComponentModel.ComponentResourceManager = New System.ComponentModel.ComponentResourceManager(GetType(frmReader))
         Me.pbPresborder = New System.Windows.Forms.PictureBox()
         Me.pnlPres = New System.Windows.Forms.Panel()
-        Me.wbPres = New System.Windows.Forms.WebBrowser()
+        Me.wbPres = New Global.prjBrilanor.PaneBrowser()
         Me.cmsPres = New System.Windows.Forms.ContextMenuStrip(Me.components)
         Me.mnuPrescopy = New System.Windows.Forms.ToolStripMenuItem()
         Me.mnuPresspeak = New System.Windows.Forms.ToolStripMenuItem()
         Me.pnlDesc = New System.Windows.Forms.Panel()
-        Me.wbDesc = New System.Windows.Forms.WebBrowser()
+        Me.wbDesc = New Global.prjBrilanor.PaneBrowser()
         Me.cmsDesc = New System.Windows.Forms.ContextMenuStrip(Me.components)
         Me.mnuDesccopy = New System.Windows.Forms.ToolStripMenuItem()
         Me.mnuDescspeak = New System.Windows.Forms.ToolStripMenuItem()
@@ -739,9 +739,9 @@ Partial Class frmReader
     End Sub
     Friend WithEvents pbPresborder As System.Windows.Forms.PictureBox
     Friend WithEvents pnlPres As System.Windows.Forms.Panel
-    Friend WithEvents wbPres As System.Windows.Forms.WebBrowser
+    Friend WithEvents wbPres As Global.prjBrilanor.PaneBrowser
     Friend WithEvents pnlDesc As System.Windows.Forms.Panel
-    Friend WithEvents wbDesc As System.Windows.Forms.WebBrowser
+    Friend WithEvents wbDesc As Global.prjBrilanor.PaneBrowser
     Friend WithEvents pbDescborder As System.Windows.Forms.PictureBox
     Friend WithEvents mnuReader As System.Windows.Forms.MenuStrip
     Friend WithEvents mnuIndex As System.Windows.Forms.ToolStripMenuItem

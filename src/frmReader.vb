@@ -351,7 +351,7 @@ Public Class frmReader
       ' Any failure starting the PDF, including a missing file, shows this one message.
       On Error GoTo L0
 
-      myPdfProcess = System.Diagnostics.Process.Start("C:\Zalnovel\manual.pdf")
+      myPdfProcess = System.Diagnostics.Process.Start(My.Settings.InstallFolder & "manual.pdf")
       Return
 
 L0:
@@ -377,7 +377,7 @@ L0:
       Dim iserror As Boolean
 
       file_path = curbookurl & "newversion.txt"
-      getstring = "http://updates.example/newversion.txt"
+      getstring = My.Settings.UpdateAddress & "newversion.txt"
       iserror = False
       updateerror = False
       Try
@@ -402,7 +402,7 @@ L0:
             bval = MsgBox("A new version for this book is available, Would you like to download it?", MsgBoxStyle.YesNo)
             ' 6 is the Yes result of MsgBox.
             If bval = 6 Then
-               System.Diagnostics.Process.Start("http://updates.example/download.php")
+               System.Diagnostics.Process.Start(My.Settings.UpdateAddress & "download.php")
                System.Diagnostics.Process.Start("http://www.softpedia.com/dyn-search.php?search_term=zalnovel")
             End If
          Else
@@ -424,7 +424,7 @@ L0:
       Dim iserror As Boolean
 
       file_path = curbookurl & "newversion.txt"
-      getstring = "http://updates.example/newversion.txt"
+      getstring = My.Settings.UpdateAddress & "newversion.txt"
       iserror = False
       updateerror = False
       Try
@@ -446,7 +446,7 @@ L0:
 
             bval = MsgBox("A new version for this book is available, Would you like to download it?", MsgBoxStyle.YesNo)
             If bval = 6 Then
-               System.Diagnostics.Process.Start("http://updates.example/download.php")
+               System.Diagnostics.Process.Start(My.Settings.UpdateAddress & "download.php")
                System.Diagnostics.Process.Start("http://www.softpedia.com/dyn-search.php?search_term=zalnovel")
             End If
          End If
@@ -1014,7 +1014,7 @@ L0:
       For unitno = 0 To f.unitcntr - 1
          For chapno = 0 To f.chaptercntr(unitno) - 1
             For topicno = 0 To f.topiccntr(unitno, chapno) - 1
-               tmp = My.Computer.FileSystem.ReadAllText(f.base & f.unitinfo(unitno).pageurl & "\" & f.chapinfo(unitno).pageinfo(chapno).pageurl & "\" & f.topicinfo(unitno).page2d(chapno).pageinfo(topicno).pageurl & ".txt")
+               tmp = My.Computer.FileSystem.ReadAllText(f.base & f.unitinfo(unitno).pageurl & "/" & f.chapinfo(unitno).pageinfo(chapno).pageurl & "/" & f.topicinfo(unitno).page2d(chapno).pageinfo(topicno).pageurl & ".txt")
 
                If tmp.ToLower.Contains(searchtext.ToLower) Then
 
@@ -1114,7 +1114,7 @@ L0:
    End Sub
 
    Private Sub save_settings()
-      Using reader As XmlWriter = XmlWriter.Create("C:\Zalnovel\User_data\settings.xml")
+      Using reader As XmlWriter = XmlWriter.Create(My.Settings.InstallFolder & "User_data/settings.xml")
          reader.WriteStartDocument()
          reader.WriteStartElement("settings")
          ' Attribute names must match those that load_settings reads.
@@ -1132,10 +1132,10 @@ L0:
    End Sub
 
    Private Sub load_settings()
-      If My.Computer.FileSystem.FileExists("C:\Zalnovel\User_data\settings.xml") = True Then 'Open this page instead of default
+      If My.Computer.FileSystem.FileExists(My.Settings.InstallFolder & "User_data/settings.xml") = True Then 'Open this page instead of default
          Dim val As String
 
-         Using reader As XmlReader = XmlReader.Create("C:\Zalnovel\User_data\settings.xml")
+         Using reader As XmlReader = XmlReader.Create(My.Settings.InstallFolder & "User_data/settings.xml")
 
             Do While (reader.Read())
                If (reader.IsStartElement()) Then

@@ -58,7 +58,7 @@ Module mdControl
 
 
     ''' <summary>
-    ''' Loads every book element from each file in the fixed content folder whose name ends in
+    ''' Loads every book element from each file in the install folder's Content whose name ends in
     ''' lowercase "xml", counting across all files. With no such file, book stays Nothing and
     ''' bookctr becomes 0.
     ''' </summary>
@@ -66,7 +66,7 @@ Module mdControl
         Dim file As String
         Dim bookctr2 As Integer = 0
         Dim filenames() As String
-        filenames = IO.Directory.GetFiles("C:\Academit\Content\")
+        filenames = IO.Directory.GetFiles(My.Settings.InstallFolder & "Content/")
         For Each file In filenames
             ' The reversed path starts with "lmx" only when the name ends in lowercase "xml", so
             ' "Maths.XML" is skipped.

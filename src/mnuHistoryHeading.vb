@@ -72,7 +72,7 @@ Public Class mnuHistoryHeading
 
         cmdGo.Top = 0.03 * h
         '/================================================
-        bm_web = New BookmarkThing("C:\Zalnovel\")
+        bm_web = New BookmarkThing(My.Settings.InstallFolder)
         refreshbookmarks()
     End Sub
 

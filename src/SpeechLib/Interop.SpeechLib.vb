@@ -30,4 +30,14 @@ Public Interface ISpeechVoice
      System.Runtime.InteropServices.MarshalAsAttribute(System.Runtime.InteropServices.UnmanagedType.BStr)> ByVal Text As String, <System.Runtime.InteropServices.InAttribute()> Optional ByVal Flags As SpeechVoiceSpeakFlags = SpeechVoiceSpeakFlags.SVSFDefault) As Integer
     
 End Interface
+
+''' <summary>
+''' Flags of ISpeechVoice.Speak, in SAPI's numbering.
+''' </summary>
+<System.Flags()>  _
+Public Enum SpeechVoiceSpeakFlags
+    SVSFDefault = 0
+    SVSFlagsAsync = 1
+    SVSFPurgeBeforeSpeak = 2
+End Enum
 End Namespace

@@ -1,0 +1,22 @@
+#!/usr/bin/env bash
+# Builds and starts the reader on the sample install folder (stubs/sample), with the update
+# server (a static file server over stubs/updates) on 127.0.0.1:8765. Runs under Xvfb when no
+# display is set.
+set -e
+root=$(cd "$(dirname "$0")" && pwd)
+dotnet build "$root/src/prjBrilanor.vbproj" -nologo -v q
+bin=$root/src/bin/Debug/net48
+install=$root/stubs/sample/
+sed -i "s|<value>C:.Zalnovel.</value>|<value>$install</value>|; s|http://updates.example/|http://127.0.0.1:8765/|" "$bin/prjBrilanor.exe.config"
+python3 -m http.server 8765 --bind 127.0.0.1 --directory "$root/stubs/updates" >/dev/null 2>&1 &
+server=$!
+trap 'kill $server' EXIT
+# Topics name their neighbours relative to the install folder, as on the machines the books
+# were made for.
+cd "$install"
+export MONO_BROWSER_ENGINE=webkit
+if [ -n "$DISPLAY" ]; then
+    mono "$bin/prjBrilanor.exe"
+else
+    xvfb-run -a -s "-screen 0 1280x1024x24" mono "$bin/prjBrilanor.exe"
+fi

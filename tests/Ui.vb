@@ -1,0 +1,139 @@
+Imports System.Collections.Generic
+Imports System.IO
+Imports System.Reflection
+Imports System.Threading
+
+''' <summary>
+''' Runs the program's forms on one UI thread, answers the dialogs they open and gives each test
+''' its own copy of the sample install folder.
+''' </summary>
+Module Ui
+    Private uiThread As Thread
+    Private host As Form
+    Private ReadOnly answers As New Queue(Of DialogResult)
+    Private ReadOnly onOpen As New Dictionary(Of Type, Action(Of Form))
+    ''' <summary>The texts of the message boxes closed so far.</summary>
+    Public ReadOnly Messages As New List(Of String)
+    Public Install As String
+
+    Private Sub Start()
+        Environment.SetEnvironmentVariable("MONO_BROWSER_ENGINE", "webkit")
+        Dim ready As New ManualResetEvent(False)
+        uiThread = New Thread(Sub()
+                                  host = New Form()
+                                  Dim handle = host.Handle
+                                  Dim watch As New System.Windows.Forms.Timer With {.Interval = 50}
+                                  AddHandler watch.Tick, AddressOf Answer
+                                  watch.Start()
+                                  ready.Set()
+                                  Application.Run()
+                              End Sub)
+        uiThread.SetApartmentState(ApartmentState.STA)
+        uiThread.IsBackground = True
+        uiThread.Start()
+        ready.WaitOne()
+    End Sub
+
+    ''' <summary>
+    ''' Closes each message box with the next queued answer (OK when none is queued) and hands
+    ''' each form that a test waits for to its action.
+    ''' </summary>
+    Private Sub Answer(ByVal sender As Object, ByVal e As EventArgs)
+        For Each form As Form In New List(Of Form)(Application.OpenForms.Cast(Of Form))
+            If form.GetType().Name = "MessageBoxForm" AndAlso form.Visible AndAlso form.DialogResult = DialogResult.None Then
+                Messages.Add(CStr(form.GetType().GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(form)))
+                form.DialogResult = If(answers.Count > 0, answers.Dequeue(), DialogResult.OK)
+            ElseIf form.Visible AndAlso onOpen.ContainsKey(form.GetType()) Then
+                Dim act = onOpen(form.GetType())
+                onOpen.Remove(form.GetType())
+                act(form)
+            End If
+        Next
+    End Sub
+
+    ''' <summary>Runs body on the UI thread, on a fresh copy of the sample install folder.</summary>
+    Public Sub Run(ByVal body As Action)
+        If uiThread Is Nothing Then Start()
+        Install = Path.Combine(Path.GetTempPath(), "brilanor-" & Guid.NewGuid().ToString("N")) & "/"
+        CopyFolder(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "../../../../stubs/sample"), Install)
+        Messages.Clear()
+        answers.Clear()
+        onOpen.Clear()
+        Dim failure As Exception = Nothing
+        host.Invoke(New MethodInvoker(Sub()
+                                          Try
+                                              Environment.CurrentDirectory = Install
+                                              Global.prjBrilanor.My.MySettings.Default("InstallFolder") = Install
+                                              body()
+                                          Catch ex As Exception
+                                              failure = ex
+                                          Finally
+                                              For Each form As Form In New List(Of Form)(Application.OpenForms.Cast(Of Form))
+                                                  If form IsNot host Then form.Dispose()
+                                              Next
+                                          End Try
+                                      End Sub))
+        If failure IsNot Nothing Then Throw New Exception(failure.ToString())
+    End Sub
+
+    Private Sub CopyFolder(ByVal source As String, ByVal target As String)
+        Directory.CreateDirectory(target)
+        For Each file In Directory.GetFiles(source)
+            System.IO.File.Copy(file, Path.Combine(target, Path.GetFileName(file)))
+        Next
+        For Each d In Directory.GetDirectories(source)
+            CopyFolder(d, Path.Combine(target, Path.GetFileName(d)))
+        Next
+    End Sub
+
+    ''' <summary>Queues the answers for the next message boxes.</summary>
+    Public Sub Reply(ByVal ParamArray results As DialogResult())
+        For Each r In results
+            answers.Enqueue(r)
+        Next
+    End Sub
+
+    ''' <summary>Runs act on the next form of type T once it shows (for modal dialogs).</summary>
+    Public Sub WhenShown(Of T As Form)(ByVal act As Action(Of T))
+        onOpen(GetType(T)) = Sub(shown) act(CType(shown, T))
+    End Sub
+
+    ''' <summary>Lets pending window messages and timers run.</summary>
+    Public Sub Pump(Optional ByVal milliseconds As Integer = 100)
+        Dim until = DateTime.Now.AddMilliseconds(milliseconds)
+        Do
+            Application.DoEvents()
+            Thread.Sleep(10)
+        Loop While DateTime.Now < until
+    End Sub
+
+    Public ReadOnly Property Forms As Global.prjBrilanor.My.MyProject.MyForms
+        Get
+            Return Global.prjBrilanor.My.MyProject.Forms
+        End Get
+    End Property
+
+    ''' <summary>Opens the catalog and clicks the named button of the book at url.</summary>
+    Public Function OpenCatalog() As frmCatalog
+        Dim catalog = Forms.frmCatalog
+        catalog.Show()
+        Return catalog
+    End Function
+
+    Public Sub ClickBook(ByVal catalog As frmCatalog, ByVal url As String, ByVal text As String)
+        For Each c As Control In catalog.pnlBook.Controls
+            If TypeOf c Is Button AndAlso c.Text = text AndAlso CStr(c.Tag) = url Then CType(c, Button).PerformClick()
+        Next
+    End Sub
+
+    ''' <summary>Opens the sample's physics book the way a user does, from the catalog.</summary>
+    Public Function OpenReader() As frmReader
+        ClickBook(OpenCatalog(), "physics", "View Book")
+        Return Forms.frmReader
+    End Function
+
+    ''' <summary>The topic base path that the reader keeps for a topic of the sample book.</summary>
+    Public Function Topic(ByVal name As String) As String
+        Return New Uri(Install & "Content/physics/" & name).AbsoluteUri
+    End Function
+End Module
