@@ -7,6 +7,8 @@ root=$(cd "$(dirname "$0")" && pwd)
 dotnet build "$root/src/prjBrilanor.vbproj" -nologo -v q
 bin=$root/src/bin/Debug/net48
 install=$root/stubs/sample/
+# Images are kept as base64 text in the repository.
+for cover in "$install"Content/*.base64; do base64 -d "$cover" > "${cover%.base64}"; done
 sed -i "s|<value>C:.Zalnovel.</value>|<value>$install</value>|; s|http://updates.example/|http://127.0.0.1:8765/|" "$bin/prjBrilanor.exe.config"
 python3 -m http.server 8765 --bind 127.0.0.1 --directory "$root/stubs/updates" >/dev/null 2>&1 &
 server=$!

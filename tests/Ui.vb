@@ -79,7 +79,12 @@ Module Ui
     Private Sub CopyFolder(ByVal source As String, ByVal target As String)
         Directory.CreateDirectory(target)
         For Each file In Directory.GetFiles(source)
-            System.IO.File.Copy(file, Path.Combine(target, Path.GetFileName(file)))
+            ' Images are kept as base64 text in the repository.
+            If file.EndsWith(".base64") Then
+                System.IO.File.WriteAllBytes(Path.Combine(target, Path.GetFileNameWithoutExtension(file)), Convert.FromBase64String(System.IO.File.ReadAllText(file)))
+            Else
+                System.IO.File.Copy(file, Path.Combine(target, Path.GetFileName(file)))
+            End If
         Next
         For Each d In Directory.GetDirectories(source)
             CopyFolder(d, Path.Combine(target, Path.GetFileName(d)))
