@@ -144,7 +144,7 @@ notfound:
             MsgBox("This book is made for older version, Please download the latest version of this book", MsgBoxStyle.Information)
             Exit Sub
         End If
-        mainreader = New frmReader
+        mainreader = frmReader
         frmReader.Show()
         Me.Hide()
     End Sub

@@ -3,6 +3,8 @@ Imports System.IO
 Imports System.Reflection
 Imports System.Threading
 
+<Assembly: CollectionBehavior(DisableTestParallelization:=True)>
+
 ''' <summary>
 ''' Runs the program's forms on one UI thread, answers the dialogs they open and gives each test
 ''' its own copy of the sample install folder.
@@ -64,6 +66,8 @@ Module Ui
                                           Try
                                               Environment.CurrentDirectory = Install
                                               Global.prjBrilanor.My.MySettings.Default("InstallFolder") = Install
+                                              ' No update server listens here unless a test starts one.
+                                              Global.prjBrilanor.My.MySettings.Default("UpdateAddress") = "http://127.0.0.1:9/"
                                               body()
                                           Catch ex As Exception
                                               failure = ex
@@ -101,6 +105,11 @@ Module Ui
     ''' <summary>Runs act on the next form of type T once it shows (for modal dialogs).</summary>
     Public Sub WhenShown(Of T As Form)(ByVal act As Action(Of T))
         onOpen(GetType(T)) = Sub(shown) act(CType(shown, T))
+    End Sub
+
+    ''' <summary>Calls a form's private event handler, as its control would.</summary>
+    Public Sub Raise(ByVal target As Object, ByVal handler As String, ByVal e As EventArgs)
+        target.GetType().GetMethod(handler, BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(target, New Object() {target, e})
     End Sub
 
     ''' <summary>Lets pending window messages and timers run.</summary>
