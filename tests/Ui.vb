@@ -17,6 +17,7 @@ Module Ui
     ''' <summary>The texts of the message boxes closed so far.</summary>
     Public ReadOnly Messages As New List(Of String)
     Public Install As String
+    Private failure As Exception
 
     Private Sub Start()
         Environment.SetEnvironmentVariable("MONO_BROWSER_ENGINE", "webkit")
@@ -48,7 +49,17 @@ Module Ui
             ElseIf form.Visible AndAlso onOpen.ContainsKey(form.GetType()) Then
                 Dim act = onOpen(form.GetType())
                 onOpen.Remove(form.GetType())
-                act(form)
+                Dim shown = form
+                ' Run outside this tick, so that message boxes the action opens are answered too.
+                host.BeginInvoke(New MethodInvoker(Sub()
+                                                       Try
+                                                           act(shown)
+                                                       Catch ex As Exception
+                                                           ' Reported by Run once the dialog has closed.
+                                                           failure = ex
+                                                           shown.Close()
+                                                       End Try
+                                                   End Sub))
             End If
         Next
     End Sub
@@ -61,7 +72,7 @@ Module Ui
         Messages.Clear()
         answers.Clear()
         onOpen.Clear()
-        Dim failure As Exception = Nothing
+        failure = Nothing
         host.Invoke(New MethodInvoker(Sub()
                                           Try
                                               Environment.CurrentDirectory = Install
@@ -70,7 +81,7 @@ Module Ui
                                               Global.prjBrilanor.My.MySettings.Default("UpdateAddress") = "http://127.0.0.1:9/"
                                               body()
                                           Catch ex As Exception
-                                              failure = ex
+                                              If failure Is Nothing Then failure = ex
                                           Finally
                                               For Each form As Form In New List(Of Form)(Application.OpenForms.Cast(Of Form))
                                                   If form IsNot host Then form.Dispose()
