@@ -17,6 +17,8 @@ Public Class PaneBrowser
         ' A new page starts with nothing selected.
         allSelected = False
         MyBase.OnNavigating(e)
+        ' Mono's WebBrowser does not hand Cancel on to the page engine; stopping ends the load.
+        If e.Cancel Then [Stop]()
     End Sub
 
     Public Class PaneDocument

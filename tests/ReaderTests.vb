@@ -18,6 +18,9 @@ Public Class ReaderTests
                 Assert.Equal(Topic("Unit1/Chap1/t1"), curpage.cururl)
                 Assert.Equal(Topic("Unit1/Chap1/t1Desc.htm"), reader.wbDesc.Url.AbsoluteUri)
                 Assert.Equal("1.Distance U1:C1:T1", HistoryTexts(reader)(0))
+                ' The detailed view refuses web pages.
+                reader.wbDesc.Navigate("http://www.example.com/")
+                Assert.Equal(Topic("Unit1/Chap1/t1Desc.htm"), reader.wbDesc.Url.AbsoluteUri)
             End Sub)
     End Sub
 
