@@ -13,7 +13,7 @@ if [ ! -d "$install" ]; then
     # Images are kept as base64 text in the repository.
     for cover in "$install"Content/*.base64; do base64 -d "$cover" > "${cover%.base64}"; done
 fi
-sed -i "s|<value>C:.Zalnovel.</value>|<value>$install</value>|; s|http://updates.example/|http://127.0.0.1:8765/|" "$bin/prjBrilanor.exe.config"
+sed "s|<value>C:.Zalnovel.</value>|<value>$install</value>|; s|http://updates.example/|http://127.0.0.1:8765/|" "$root/src/app.config" > "$bin/prjBrilanor.exe.config"
 python3 -m http.server 8765 --bind 127.0.0.1 --directory "$root/stubs/updates" >/dev/null 2>&1 &
 server=$!
 trap 'kill $server' EXIT

@@ -128,9 +128,9 @@ Public Class frmCatalog
     End Sub
     Private Sub readpdf(ByVal sender As Object, ByVal e As EventArgs)
         Dim bookno As String = sender.Tag
-        ' Any error from Process.Start ends in the same message, including a missing PDF file.
+        ' Any error from DesktopOpener.Start ends in the same message, including a missing PDF file.
         On Error GoTo notfound
-        System.Diagnostics.Process.Start(My.Settings.InstallFolder & "Content/" + bookno + ".pdf")
+        DesktopOpener.Start(My.Settings.InstallFolder & "Content/" + bookno + ".pdf")
         Exit Sub
 notfound:
         MsgBox("Please install a pdf reader and retry")

@@ -351,7 +351,7 @@ Public Class frmReader
       ' Any failure starting the PDF, including a missing file, shows this one message.
       On Error GoTo L0
 
-      myPdfProcess = System.Diagnostics.Process.Start(My.Settings.InstallFolder & "manual.pdf")
+      myPdfProcess = DesktopOpener.Start(My.Settings.InstallFolder & "manual.pdf")
       Return
 
 L0:
@@ -402,8 +402,8 @@ L0:
             bval = MsgBox("A new version for this book is available, Would you like to download it?", MsgBoxStyle.YesNo)
             ' 6 is the Yes result of MsgBox.
             If bval = 6 Then
-               System.Diagnostics.Process.Start(My.Settings.UpdateAddress & "download.php")
-               System.Diagnostics.Process.Start("http://www.softpedia.com/dyn-search.php?search_term=zalnovel")
+               DesktopOpener.Start(My.Settings.UpdateAddress & "download.php")
+               DesktopOpener.Start("http://www.softpedia.com/dyn-search.php?search_term=zalnovel")
             End If
          Else
             MsgBox("You are running the latest version of the s/w", MsgBoxStyle.Information)
@@ -446,8 +446,8 @@ L0:
 
             bval = MsgBox("A new version for this book is available, Would you like to download it?", MsgBoxStyle.YesNo)
             If bval = 6 Then
-               System.Diagnostics.Process.Start(My.Settings.UpdateAddress & "download.php")
-               System.Diagnostics.Process.Start("http://www.softpedia.com/dyn-search.php?search_term=zalnovel")
+               DesktopOpener.Start(My.Settings.UpdateAddress & "download.php")
+               DesktopOpener.Start("http://www.softpedia.com/dyn-search.php?search_term=zalnovel")
             End If
          End If
 

@@ -21,4 +21,22 @@ Public Class CatalogTests
                 Assert.DoesNotContain(Application.OpenForms.Cast(Of Form)(), Function(f) TypeOf f Is frmReader)
             End Sub)
     End Sub
+
+    <Fact>
+    Public Sub ThePdfAndTheManualOpenInTheDesktopOpenerAndAMissingManualGivesTheMessage()
+        Run(Sub()
+                Dim opened = RecordOpener()
+                ClickBook(OpenCatalog(), "physics", "Read Pdf Version")
+                Assert.Equal(Install & "Content/physics.pdf", LinesOf(opened, 1).Single())
+                Dim reader = OpenReader()
+                reader.mnuHelp.PerformClick()
+                Assert.Equal(Install & "manual.pdf", LinesOf(opened, 2).Last())
+                Assert.Empty(Messages)
+                IO.File.Delete(Install & "manual.pdf")
+                reader.mnuHelp.PerformClick()
+                Pump()
+                Assert.Equal("Please install a pdf reader and retry", Messages.Single())
+                Assert.Equal(2, IO.File.ReadAllLines(opened).Length)
+            End Sub)
+    End Sub
 End Class

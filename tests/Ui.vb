@@ -123,6 +123,29 @@ Module Ui
         target.GetType().GetMethod(handler, BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(target, New Object() {target, e})
     End Sub
 
+    ''' <summary>
+    ''' Puts first on PATH an xdg-open that writes each file or address it is asked to open as a
+    ''' line of the returned file.
+    ''' </summary>
+    Public Function RecordOpener() As String
+        Dim bin = Install & "bin/"
+        Directory.CreateDirectory(bin)
+        File.WriteAllText(bin & "xdg-open", "#!/bin/sh" & vbLf & "echo ""$1"" >> " & bin & "opened" & vbLf)
+        Process.Start("chmod", "+x " & bin & "xdg-open").WaitForExit()
+        Environment.SetEnvironmentVariable("PATH", bin & ":" & Environment.GetEnvironmentVariable("PATH"))
+        Return bin & "opened"
+    End Function
+
+    ''' <summary>The lines of a file that another process writes, once it has count of them.</summary>
+    Public Function LinesOf(ByVal file As String, ByVal count As Integer) As String()
+        Dim until = DateTime.Now.AddSeconds(10)
+        Do While DateTime.Now < until
+            If System.IO.File.Exists(file) AndAlso System.IO.File.ReadAllLines(file).Length >= count Then Exit Do
+            Pump()
+        Loop
+        Return System.IO.File.ReadAllLines(file)
+    End Function
+
     ''' <summary>Lets pending window messages and timers run.</summary>
     Public Sub Pump(Optional ByVal milliseconds As Integer = 100)
         Dim until = DateTime.Now.AddMilliseconds(milliseconds)
