@@ -105,6 +105,7 @@ Public Class frmReader
       f = Nothing
       notetag = Nothing
       savelastpage()
+      curpage = Nothing
       save_settings()
       frmCatalog.Show()
    End Sub

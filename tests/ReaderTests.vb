@@ -83,6 +83,7 @@ Public Class ReaderTests
                 rateofspeak = 0
                 reader = OpenReader()
                 Assert.Equal(Topic("Unit1/Chap1/t2"), curpage.cururl)
+                Assert.Equal("1.Velocity U1:C1:T2", HistoryTexts(reader)(0))
                 Assert.False(updatetracker)
                 Assert.False(reader.mnuToggleupdate.Checked)
                 Assert.Equal(3, rateofspeak)
