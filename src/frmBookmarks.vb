@@ -165,7 +165,8 @@ Public Class frmBookmarks
         chkcolumn.HeaderText = "Select"
         chkcolumn.Name = "chk"
         chkcolumn.Visible = False
-
+        ' Multiple selection ends with every rebuild, so the Delete button goes with the column.
+        cmdDelete.Visible = False
 
     End Sub
 

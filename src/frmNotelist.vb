@@ -12,7 +12,8 @@ Public Class frmNotelist
 
     ''' <summary>
     ''' Rebuilds the columns and fills the rows. Callers must clear the rows first, because rows are
-    ''' only added here. The Select column comes back hidden each time.
+    ''' only added here. The Select column comes back hidden each time, and the Delete button
+    ''' with it.
     ''' </summary>
     Public Sub refreshlist()
         Dim i As Integer
@@ -64,6 +65,7 @@ Public Class frmNotelist
         chkc.HeaderText = "Select"
         chkc.Name = "chk"
         chkc.Visible = False
+        cmdDelete.Visible = False
     End Sub
     ''' <summary>
     ''' parabase is joined directly to "User_data/", so it must end with a path separator.

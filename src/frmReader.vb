@@ -176,6 +176,7 @@ Public Class frmReader
    Private Sub mnuSeebm_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuSeebm.Click
       bookmarkform = New frmBookmarks(bm_book)
       bookmarkform.ShowDialog()
+      bookmarkform.Dispose()
 
       If bmrefer Then
          loadpage(globalurl)
@@ -222,11 +223,15 @@ Public Class frmReader
 
       tsearch.Start()
       cmdStopsearch.Visible = True
-      ' Join blocks the UI thread until search() returns, so resultctr, curctr and results are
-      ' final below.
-      tsearch.Join()
+      ' Waits for search() to return or be stopped, letting the form (and its stop button) work
+      ' meanwhile, so resultctr and results are final below.
+      Do While Not tsearch.Join(50)
+         Application.DoEvents()
+      Loop
 
       If resultctr > 0 Then
+         ' A stopped search leaves curctr as it was; its results start at the first too.
+         curctr = 0
          cmdEndsearch.Visible = True
          cmdNextresult.Visible = True
          cmdPrevresult.Visible = True
@@ -234,9 +239,9 @@ Public Class frmReader
 
          ' Saves the page to return to when search mode ends.
          b4search.cururl = curpage.cururl
-         b4search.unitno = b4search.unitno
+         b4search.unitno = curpage.unitno
          b4search.chapno = curpage.chapno
-         b4search.topicno = b4search.topicno
+         b4search.topicno = curpage.topicno
          loadpage(results(curctr).searchurl)
          wbDesc.Select()
 
@@ -382,9 +387,8 @@ L0:
       iserror = False
       updateerror = False
       Try
-         ' This overload doesn't overwrite. If newversion.txt is left over from an earlier run,
-         ' the download throws and the check is reported as a connection failure.
-         My.Computer.Network.DownloadFile(getstring, file_path)
+         ' Overwrites a newversion.txt left over from an earlier run.
+         My.Computer.Network.DownloadFile(getstring, file_path, "", "", False, 100000, True)
       Catch ex As Exception
          iserror = True
          updateerror = True
@@ -429,7 +433,7 @@ L0:
       iserror = False
       updateerror = False
       Try
-         My.Computer.Network.DownloadFile(getstring, file_path)
+         My.Computer.Network.DownloadFile(getstring, file_path, "", "", False, 100000, True)
       Catch ex As Exception
          iserror = True
          updateerror = True
@@ -736,7 +740,8 @@ L0:
 
       tmp = CType(sender, ToolStripMenuItem).Tag
 
-      loadpage(tmp)
+      ' An entry not filled yet has no Tag.
+      If tmp <> "" Then loadpage(tmp)
    End Sub
 
    Public Sub bookmarkmenuclickhandler(ByVal sender As Object, ByVal e As EventArgs)
@@ -1034,15 +1039,18 @@ L0:
          Next
       Next
 
-      If resultctr = 0 Then
-         lblInfo.Text = "No results found"
-         cmdWebSearch.Visible = True
-      Else
-         curctr = 0
-         lblInfo.Text = "Showing " & (curctr + 1).ToString & " of " & resultctr.ToString
-      End If
+      ' The form's own thread runs while the search does, so the form is set on that thread.
+      Invoke(New MethodInvoker(Sub()
+                                  If resultctr = 0 Then
+                                     lblInfo.Text = "No results found"
+                                     cmdWebSearch.Visible = True
+                                  Else
+                                     curctr = 0
+                                     lblInfo.Text = "Showing " & (curctr + 1).ToString & " of " & resultctr.ToString
+                                  End If
 
-      cmdStopsearch.Visible = False
+                                  cmdStopsearch.Visible = False
+                               End Sub))
    End Sub
 
    Private Sub stopsearch()

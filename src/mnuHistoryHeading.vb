@@ -222,6 +222,7 @@ Public Class mnuHistoryHeading
         bookmarkform = New frmBookmarks(bm_web)
 
         bookmarkform.ShowDialog()
+        bookmarkform.Dispose()
         ' The flags are read after the dialog closes and then cleared, so the next opening starts
         ' with both False.
         If bmrefer = True Then

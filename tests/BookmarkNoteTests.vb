@@ -42,17 +42,23 @@ Public Class BookmarkNoteTests
                 reader.mnuBmrkthispage.PerformClick()
                 reader.mnuNextpage.PerformClick()
                 reader.mnuBmrkthispage.PerformClick()
+                reader.mnuNextpage.PerformClick()
+                reader.mnuBmrkthispage.PerformClick()
                 WhenShown(Of frmBookmarks)(Sub(dialog)
                                                dialog.cmdMultiSelect.PerformClick()
                                                dialog.dgBookmarks.Rows(0).Cells(5).Value = True
                                                dialog.dgBookmarks.Rows(2).Cells(5).Value = True
+                                               dialog.cmdDelete.PerformClick()
+                                               ' Multiple selection starts again after a delete.
+                                               dialog.cmdMultiSelect.PerformClick()
+                                               dialog.dgBookmarks.Rows(0).Cells(5).Value = True
                                                dialog.cmdDelete.PerformClick()
                                                dialog.Close()
                                            End Sub)
                 reader.mnuSeebm.PerformClick()
                 Dim saved As New BookmarkThing(curbookurl)
                 Assert.Equal(1, CInt(saved.totalcntr))
-                Assert.Equal(Topic("Unit1/Chap1/t2"), saved.bookinfo(0).url)
+                Assert.Equal(Topic("Unit1/Chap1/t1"), saved.bookinfo(0).url)
             End Sub)
     End Sub
 
@@ -114,12 +120,17 @@ Public Class BookmarkNoteTests
                 AddNote(reader, "First", "one")
                 AddNote(reader, "Second", "two")
                 AddNote(reader, "Third", "three")
+                AddNote(reader, "Fourth", "four")
                 ' Go to Note on the newest row opens it.
                 WhenShown(Of frmNotelist)(Sub(dialog) Raise(dialog, "dgNotelist_CellClick", New DataGridViewCellEventArgs(5, 0)))
                 reader.mnuSeenotes.PerformClick()
-                Assert.Equal("three", Application.OpenForms.OfType(Of frmNotes)().Single().txtNote.Text)
+                Assert.Equal("four", Application.OpenForms.OfType(Of frmNotes)().Single().txtNote.Text)
                 WhenShown(Of frmNotelist)(Sub(dialog)
-                                              Raise(dialog, "dgNotelist_CellClick", New DataGridViewCellEventArgs(6, 2))
+                                              Raise(dialog, "dgNotelist_CellClick", New DataGridViewCellEventArgs(6, 3))
+                                              dialog.cmdMultiSelect.PerformClick()
+                                              dialog.dgNotelist.Rows(0).Cells(7).Value = True
+                                              dialog.cmdDelete.PerformClick()
+                                              ' Multiple selection starts again after a delete.
                                               dialog.cmdMultiSelect.PerformClick()
                                               dialog.dgNotelist.Rows(0).Cells(7).Value = True
                                               dialog.cmdDelete.PerformClick()

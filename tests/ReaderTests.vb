@@ -28,6 +28,9 @@ Public Class ReaderTests
     Public Sub ChoosingATopicRecordsItAndKeepsTheLastTenInHistory()
         Run(Sub()
                 Dim reader = OpenReader()
+                ' An entry not filled yet opens nothing.
+                reader.mnuHistoryHeading.DropDownItems(9).PerformClick()
+                Assert.Equal(Topic("Unit1/Chap1/t1"), curpage.cururl)
                 reader.mnuTopic(1).mnu_2(0).mnu_1(0).mnuPage.PerformClick()
                 Assert.Equal(Topic("Unit2/Chap1/t4"), curpage.cururl)
                 Assert.Equal(Topic("Unit2/Chap1/t4Desc.htm"), reader.wbDesc.Url.AbsoluteUri)
@@ -124,6 +127,19 @@ Public Class ReaderTests
                 Pump()
                 Assert.Equal("No results found", reader.lblInfo.Text)
                 Assert.True(reader.cmdWebresult.Visible)
+                ' Stop can be clicked while a search through a large book runs.
+                File.WriteAllText(Install & "Content/physics/Unit1/Chap1/t1.txt", New String("a"c, 20000000))
+                Dim stopped = False
+                reader.BeginInvoke(New MethodInvoker(Sub()
+                                                         stopped = reader.cmdStopsearch.Visible
+                                                         reader.cmdStopsearch.PerformClick()
+                                                     End Sub))
+                reader.txtSearch.Text = "LIGHT"
+                reader.cmdSearch.PerformClick()
+                Pump()
+                Assert.True(stopped)
+                Assert.False(reader.cmdStopsearch.Visible)
+                Assert.Equal(Topic("Unit1/Chap1/t1"), curpage.cururl)
             End Sub)
     End Sub
 End Class
