@@ -308,9 +308,9 @@ Public Class frmReader
    End Sub
 
    Private Sub cmdTbinternet_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdTbwebsearch.Click
-      Dim bm As New Global.prjBrilanor.mnuHistoryHeading
+      Dim browserform As New frmBrowser
 
-      bm.ShowDialog()
+      browserform.ShowDialog()
    End Sub
 
    Private Sub txtSearch_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles txtSearch.KeyDown

@@ -90,7 +90,7 @@ Public Class ToolTests
     Public Sub TheWebBrowserFormOpensTabsWalksBackAndSavesBookmarks()
         Run(Sub()
                 Dim reader = OpenReader()
-                WhenShown(Of mnuHistoryHeading)(Sub(web)
+                WhenShown(Of frmBrowser)(Sub(web)
                                                     Dim tabs = web.TabControl1
                                                     Dim first = CType(tabs.SelectedTab.Tag, CustomBrowser)
                                                     Assert.StartsWith("http://www.delta-search.com", first.Url.ToString())

@@ -1,6 +1,6 @@
 Option Explicit On
 Imports System.Web
-Public Class mnuHistoryHeading
+Public Class frmBrowser
 
 
     Public Sub New()

@@ -1,5 +1,5 @@
 <Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
-Partial Class mnuHistoryHeading
+Partial Class frmBrowser
     Inherits System.Windows.Forms.Form
 
     'Form overrides dispose to clean up the component list.
@@ -23,7 +23,7 @@ Partial Class mnuHistoryHeading
     <System.Diagnostics.DebuggerStepThrough()> _
     Private Sub InitializeComponent()
         Me.components = New System.ComponentModel.Container()
-        Dim resources As System.ComponentModel.ComponentResourceManager = New System.ComponentModel.ComponentResourceManager(GetType(mnuHistoryHeading))
+        Dim resources As System.ComponentModel.ComponentResourceManager = New System.ComponentModel.ComponentResourceManager(GetType(frmBrowser))
         Me.pcbClose = New System.Windows.Forms.PictureBox()
         Me.cmdGo = New System.Windows.Forms.Button()
         Me.cmdAddtab = New System.Windows.Forms.Button()
@@ -186,7 +186,7 @@ Partial Class mnuHistoryHeading
         Me.txtSearch.Size = New System.Drawing.Size(100, 29)
         Me.txtSearch.TabIndex = 16
         '
-        'mnuHistoryHeading
+        'frmBrowser
         '
         Me.AutoScaleDimensions = New System.Drawing.SizeF(6.0!, 13.0!)
         Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
@@ -208,7 +208,7 @@ Partial Class mnuHistoryHeading
         Me.FormBorderStyle = System.Windows.Forms.FormBorderStyle.None
         Me.Icon = CType(resources.GetObject("$this.Icon"), System.Drawing.Icon)
         Me.MainMenuStrip = Me.MenuStrip1
-        Me.Name = "mnuHistoryHeading"
+        Me.Name = "frmBrowser"
         Me.Text = "frmBrowser"
         CType(Me.pcbClose, System.ComponentModel.ISupportInitialize).EndInit()
         Me.MenuStrip1.ResumeLayout(False)
