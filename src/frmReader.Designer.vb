@@ -73,8 +73,8 @@ Partial Class frmReader
         Me.cmdPrevresult = New System.Windows.Forms.Button()
         Me.lblInfo = New System.Windows.Forms.Label()
         Me.pnlSidetb = New System.Windows.Forms.Panel()
-        Me.cmdTbtest = New System.Windows.Forms.Button()
         Me.cmdTbnotes = New System.Windows.Forms.Button()
+        Me.cmdTbtest = New System.Windows.Forms.Button()
         Me.cmdTbabout = New System.Windows.Forms.Button()
         Me.cmdTbhelp = New System.Windows.Forms.Button()
         Me.lblQuickaccess = New System.Windows.Forms.Label()
@@ -468,8 +468,8 @@ Partial Class frmReader
         '
         Me.pnlSidetb.BackColor = System.Drawing.Color.Transparent
         Me.pnlSidetb.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
-        Me.pnlSidetb.Controls.Add(Me.cmdTbtest)
         Me.pnlSidetb.Controls.Add(Me.cmdTbnotes)
+        Me.pnlSidetb.Controls.Add(Me.cmdTbtest)
         Me.pnlSidetb.Controls.Add(Me.cmdTbabout)
         Me.pnlSidetb.Controls.Add(Me.cmdTbhelp)
         Me.pnlSidetb.Controls.Add(Me.lblQuickaccess)
@@ -483,33 +483,33 @@ Partial Class frmReader
         Me.pnlSidetb.Size = New System.Drawing.Size(59, 376)
         Me.pnlSidetb.TabIndex = 13
         '
-        'cmdTbtest
-        '
-        Me.cmdTbtest.BackColor = System.Drawing.Color.White
-        Me.cmdTbtest.BackgroundImage = My.Resources.Resources.Emblem_Note_48
-        Me.cmdTbtest.BackgroundImageLayout = System.Windows.Forms.ImageLayout.Stretch
-        Me.cmdTbtest.FlatStyle = System.Windows.Forms.FlatStyle.Flat
-        Me.cmdTbtest.Location = New System.Drawing.Point(0, 299)
-        Me.cmdTbtest.Name = "cmdTbtest"
-        Me.cmdTbtest.Size = New System.Drawing.Size(58, 52)
-        Me.cmdTbtest.TabIndex = 20
-        Me.cmdTbtest.TabStop = False
-        Me.tt.SetToolTip(Me.cmdTbtest, "See All The Notes")
-        Me.cmdTbtest.UseVisualStyleBackColor = False
-        '
         'cmdTbnotes
         '
         Me.cmdTbnotes.BackColor = System.Drawing.Color.White
-        Me.cmdTbnotes.BackgroundImage = My.Resources.Resources.test2
+        Me.cmdTbnotes.BackgroundImage = My.Resources.Resources.Emblem_Note_48
         Me.cmdTbnotes.BackgroundImageLayout = System.Windows.Forms.ImageLayout.Stretch
         Me.cmdTbnotes.FlatStyle = System.Windows.Forms.FlatStyle.Flat
-        Me.cmdTbnotes.Location = New System.Drawing.Point(-4, 323)
+        Me.cmdTbnotes.Location = New System.Drawing.Point(0, 299)
         Me.cmdTbnotes.Name = "cmdTbnotes"
         Me.cmdTbnotes.Size = New System.Drawing.Size(58, 52)
-        Me.cmdTbnotes.TabIndex = 19
+        Me.cmdTbnotes.TabIndex = 20
         Me.cmdTbnotes.TabStop = False
-        Me.tt.SetToolTip(Me.cmdTbnotes, "Take a Test")
+        Me.tt.SetToolTip(Me.cmdTbnotes, "See All The Notes")
         Me.cmdTbnotes.UseVisualStyleBackColor = False
+        '
+        'cmdTbtest
+        '
+        Me.cmdTbtest.BackColor = System.Drawing.Color.White
+        Me.cmdTbtest.BackgroundImage = My.Resources.Resources.test2
+        Me.cmdTbtest.BackgroundImageLayout = System.Windows.Forms.ImageLayout.Stretch
+        Me.cmdTbtest.FlatStyle = System.Windows.Forms.FlatStyle.Flat
+        Me.cmdTbtest.Location = New System.Drawing.Point(-4, 323)
+        Me.cmdTbtest.Name = "cmdTbtest"
+        Me.cmdTbtest.Size = New System.Drawing.Size(58, 52)
+        Me.cmdTbtest.TabIndex = 19
+        Me.cmdTbtest.TabStop = False
+        Me.tt.SetToolTip(Me.cmdTbtest, "Take a Test")
+        Me.cmdTbtest.UseVisualStyleBackColor = False
         '
         'cmdTbabout
         '
@@ -797,8 +797,8 @@ Partial Class frmReader
     Friend WithEvents mnuSeenotes As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents ToolStripMenuItem3 As System.Windows.Forms.ToolStripSeparator
     Friend WithEvents NotesForThisTopicToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents cmdTbtest As System.Windows.Forms.Button
     Friend WithEvents cmdTbnotes As System.Windows.Forms.Button
+    Friend WithEvents cmdTbtest As System.Windows.Forms.Button
     Friend WithEvents cmdWebresult As System.Windows.Forms.Button
     Friend WithEvents mnuToggleupdate As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents ToolStripMenuItem4 As System.Windows.Forms.ToolStripSeparator

@@ -562,19 +562,19 @@ L0:
       cmdTbspeak.Top = cmdTbbm.Top + cmdTbbm.Height + 10
       cmdTbspeak.Left = 0
 
-      cmdTbnotes.Width = pnlSidetb.Width
-      cmdTbnotes.Height = pnlSidetb.Width
-      cmdTbnotes.Top = cmdTbspeak.Top + cmdTbspeak.Height + 10
-      cmdTbnotes.Left = 0
-
       cmdTbtest.Width = pnlSidetb.Width
       cmdTbtest.Height = pnlSidetb.Width
-      cmdTbtest.Top = cmdTbnotes.Top + cmdTbnotes.Height + 10
+      cmdTbtest.Top = cmdTbspeak.Top + cmdTbspeak.Height + 10
       cmdTbtest.Left = 0
+
+      cmdTbnotes.Width = pnlSidetb.Width
+      cmdTbnotes.Height = pnlSidetb.Width
+      cmdTbnotes.Top = cmdTbtest.Top + cmdTbtest.Height + 10
+      cmdTbnotes.Left = 0
 
       cmdTbsearch.Height = pnlSidetb.Width
       cmdTbsearch.Width = pnlSidetb.Width
-      cmdTbsearch.Top = cmdTbtest.Top + cmdTbtest.Height + 10
+      cmdTbsearch.Top = cmdTbnotes.Top + cmdTbnotes.Height + 10
       cmdTbsearch.Left = 0
 
       cmdTbhelp.Height = pnlSidetb.Width
@@ -1352,17 +1352,11 @@ L0:
       End If
    End Sub
 
-   ''' <summary>
-   ''' Opens the note list, which matches this button's tooltip and icon.
-   ''' </summary>
-   Private Sub cmdTbtest_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdTbtest.Click
+   Private Sub cmdTbnotes_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdTbnotes.Click
       mnuSeenotes.PerformClick()
    End Sub
 
-   ''' <summary>
-   ''' Opens the test, which matches this button's tooltip and icon.
-   ''' </summary>
-   Private Sub cmdTbnotes_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdTbnotes.Click
+   Private Sub cmdTbtest_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdTbtest.Click
       mnuTest.PerformClick()
    End Sub
 
