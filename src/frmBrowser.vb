@@ -183,7 +183,7 @@ Public Class frmBrowser
     End Sub
 
 
-    Private Sub BookmarkThisPageToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuBookmarkthispage.Click
+    Private Sub mnuBookmarkthispage_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuBookmarkthispage.Click
         ' BOOKMARKS THE OPENED PAGE WAST CLICKED.
         bookmarkthispage()
     End Sub

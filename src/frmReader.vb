@@ -196,7 +196,7 @@ Public Class frmReader
       bmrefer = False
    End Sub
 
-   Private Sub ReadToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuSpeak.Click
+   Private Sub mnuSpeak_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuSpeak.Click
       invokespeaker()
    End Sub
 
@@ -307,7 +307,7 @@ Public Class frmReader
       invokespeaker()
    End Sub
 
-   Private Sub cmdTbinternet_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdTbwebsearch.Click
+   Private Sub cmdTbwebsearch_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdTbwebsearch.Click
       Dim browserform As New frmBrowser
 
       browserform.ShowDialog()
@@ -351,7 +351,7 @@ Public Class frmReader
       Me.Close()
    End Sub
 
-   Private Sub AcedemitHelpToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuHelp.Click
+   Private Sub mnuHelp_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuHelp.Click
       Dim myPdfProcess As System.Diagnostics.Process
 
       ' Any failure starting the PDF, including a missing file, shows this one message.
@@ -1249,7 +1249,7 @@ L0:
 #End Region
 
 #Region "Context Menu"
-   Private Sub mnuContextspeak_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuDescspeak.Click
+   Private Sub mnuDescspeak_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuDescspeak.Click
       ' While a reader form is open, it is reused instead of creating another.
       If speakflag = False Then
          speakdesc()
@@ -1391,7 +1391,7 @@ L0:
    ''' CheckOnClick already flips Checked before Click is raised. Setting it here keeps it tied to
    ''' updatetracker, which save_settings stores on close.
    ''' </summary>
-   Private Sub UpdateTrackerOnoffToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuToggleupdate.Click
+   Private Sub mnuToggleupdate_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuToggleupdate.Click
       If updatetracker = True Then
          updatetracker = False
          mnuToggleupdate.Checked = False

@@ -29,10 +29,7 @@ Public Class frmSpeak
     Private Shared Function SetForegroundWindow(ByVal hWnd As IntPtr) As Boolean
     End Function
 
-    ''' <summary>
-    ''' Handles lblClose, the " ^" label, not Label1.
-    ''' </summary>
-    Private Sub Label1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles lblClose.Click
+    Private Sub lblClose_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles lblClose.Click
         closeit()
     End Sub
 
