@@ -15,10 +15,10 @@ Public Class frmBookmarks
 
     Private Sub frmBookmarks_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.Load
         If curbm.totalcntr = 0 Then
-            Dim ans As Integer
+            Dim ans As DialogResult
             ans = MessageBox.Show("There are no bookmarks for this book, Would you like to create one for this topic?", "Academit", MessageBoxButtons.YesNo, MessageBoxIcon.Information)
-            ' 6 is DialogResult.Yes. nobm asks the caller to create a bookmark for this topic.
-            If ans = 6 Then
+            ' nobm asks the caller to create a bookmark for this topic.
+            If ans = DialogResult.Yes Then
                 mdControl.nobm = True
                 Me.Close()
             Else

@@ -74,11 +74,11 @@ Public Class frmReader
    End Sub
 
    Private Sub webel1_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.HtmlElementEventArgs) Handles webel1.KeyDown
-      ' 37 and 39 are the Left and Right arrow key codes. Keys pressed inside the page don't reach
-      ' the form's KeyDown, so the document body is hooked as well.
-      If (e.KeyPressedCode = 37) Then
+      ' Keys pressed inside the page don't reach the form's KeyDown, so the document body is hooked
+      ' as well.
+      If (e.KeyPressedCode = Keys.Left) Then
          goleft(curpage.cururl)
-      ElseIf (e.KeyPressedCode = 39) Then
+      ElseIf (e.KeyPressedCode = Keys.Right) Then
          goright(curpage.cururl)
       End If
    End Sub
@@ -90,9 +90,9 @@ Public Class frmReader
    End Sub
 
    Private Sub webel2_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.HtmlElementEventArgs) Handles webel2.KeyDown
-      If (e.KeyPressedCode = 37) Then
+      If (e.KeyPressedCode = Keys.Left) Then
          goleft(curpage.cururl)
-      ElseIf (e.KeyPressedCode = 39) Then
+      ElseIf (e.KeyPressedCode = Keys.Right) Then
          goright(curpage.cururl)
       End If
    End Sub
@@ -402,11 +402,10 @@ L0:
 
          'Send msg on update
          If StrComp(putstring, getstring) <> 0 Then
-            Dim bval As String
+            Dim bval As MsgBoxResult
 
             bval = MsgBox("A new version for this book is available, Would you like to download it?", MsgBoxStyle.YesNo)
-            ' 6 is the Yes result of MsgBox.
-            If bval = 6 Then
+            If bval = MsgBoxResult.Yes Then
                DesktopOpener.Start(My.Settings.UpdateAddress & "download.php")
                DesktopOpener.Start("http://www.softpedia.com/dyn-search.php?search_term=zalnovel")
             End If
@@ -447,10 +446,10 @@ L0:
 
          'Send msg on update
          If StrComp(putstring, getstring) <> 0 Then
-            Dim bval As String
+            Dim bval As MsgBoxResult
 
             bval = MsgBox("A new version for this book is available, Would you like to download it?", MsgBoxStyle.YesNo)
-            If bval = 6 Then
+            If bval = MsgBoxResult.Yes Then
                DesktopOpener.Start(My.Settings.UpdateAddress & "download.php")
                DesktopOpener.Start("http://www.softpedia.com/dyn-search.php?search_term=zalnovel")
             End If
