@@ -5,7 +5,7 @@ Imports System.Xml
 
 Public Class frmReader
    ''' <summary>
-   ''' unitno, chapno and topicno are zero-based indexes into f's tables. cururl is the topic base
+   ''' unitno, chapno and topicno are zero-based indexes into bookindex's tables. cururl is the topic base
    ''' path without a file suffix.
    ''' </summary>
    Public Structure PageId
@@ -65,15 +65,15 @@ Public Class frmReader
    Public mnuTopic() As mnu3
    Private b4search As PageId
 
-   Private WithEvents webel1 As HtmlElement
-   Private WithEvents webel2 As HtmlElement
+   Private WithEvents presbody As HtmlElement
+   Private WithEvents descbody As HtmlElement
 
 #Region "Event Handlers"
    Private Sub mnuBmrkthispage_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuBmrkthispage.Click
       bookmarkthispage()
    End Sub
 
-   Private Sub webel1_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.HtmlElementEventArgs) Handles webel1.KeyDown
+   Private Sub presbody_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.HtmlElementEventArgs) Handles presbody.KeyDown
       ' Keys pressed inside the page don't reach the form's KeyDown, so the document body is hooked
       ' as well.
       If (e.KeyPressedCode = Keys.Left) Then
@@ -86,10 +86,10 @@ Public Class frmReader
    Private Sub wbDesc_DocumentCompleted(ByVal sender As System.Object, ByVal e As System.Windows.Forms.WebBrowserDocumentCompletedEventArgs) Handles wbDesc.DocumentCompleted
       ' Each load brings a new body element. Assigning the WithEvents field moves the handler from
       ' the old body to the new one.
-      webel2 = wbDesc.Document.Body
+      descbody = wbDesc.Document.Body
    End Sub
 
-   Private Sub webel2_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.HtmlElementEventArgs) Handles webel2.KeyDown
+   Private Sub descbody_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.HtmlElementEventArgs) Handles descbody.KeyDown
       If (e.KeyPressedCode = Keys.Left) Then
          goleft(curpage.cururl)
       ElseIf (e.KeyPressedCode = Keys.Right) Then
@@ -102,7 +102,7 @@ Public Class frmReader
    ''' </summary>
    Private Sub frmReader_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
       bm_book = Nothing
-      f = Nothing
+      bookindex = Nothing
       notetag = Nothing
       savelastpage()
       curpage = Nothing
@@ -119,7 +119,7 @@ Public Class frmReader
    End Sub
 
    Private Sub wbPres_DocumentCompleted(ByVal sender As System.Object, ByVal e As System.Windows.Forms.WebBrowserDocumentCompletedEventArgs) Handles wbPres.DocumentCompleted
-      webel1 = wbPres.Document.Body
+      presbody = wbPres.Document.Body
    End Sub
 
    ''' <summary>
@@ -463,14 +463,14 @@ L0:
 
 #Region "Methods"
    ''' <summary>
-   ''' f, bm_book and notes must exist before initmenu, refreshbookmarks and updatenotes read them,
+   ''' bookindex, bm_book and notes must exist before initmenu, refreshbookmarks and updatenotes read them,
    ''' so this runs first in New.
    ''' </summary>
    Private Sub initval()
       historycntr = 0
       allnotescntr = 0
 
-      f = New FileThing(curbookurl)
+      bookindex = New FileThing(curbookurl)
 
       bm_book = New BookmarkThing(curbookurl)
       notes = New NotesThing(curbookurl)
@@ -605,39 +605,39 @@ L0:
       Dim m As PageId
       Dim chapno, topicno, ctr As Integer
 
-      ReDim mnuUnit(f.unitcntr - 1)
-      ReDim mnuChap(f.unitcntr - 1)
-      ReDim mnuTopic(f.unitcntr - 1)
+      ReDim mnuUnit(bookindex.unitcntr - 1)
+      ReDim mnuChap(bookindex.unitcntr - 1)
+      ReDim mnuTopic(bookindex.unitcntr - 1)
       'Units
-      For i = 0 To f.unitcntr - 1
-         mnuUnit(i).mnuPage = New ToolStripMenuItem(i.ToString & ". " & f.unitinfo(i).pagename)
+      For i = 0 To bookindex.unitcntr - 1
+         mnuUnit(i).mnuPage = New ToolStripMenuItem(i.ToString & ". " & bookindex.unitinfo(i).pagename)
          mnuIndex.DropDownItems.Add(mnuUnit(i).mnuPage)
       Next
 
       'Chapters
-      For i = 0 To f.unitcntr - 1
+      For i = 0 To bookindex.unitcntr - 1
          ' The chapter loop must run before the topic loop, which ReDims mnu_2(chapno).mnu_1
          ' inside the array allocated here.
-         ReDim mnuChap(i).mnu_1(f.chaptercntr(i) - 1)
-         ReDim mnuTopic(i).mnu_2(f.chaptercntr(i) - 1)
-         For j = 0 To f.chaptercntr(i) - 1
+         ReDim mnuChap(i).mnu_1(bookindex.chaptercntr(i) - 1)
+         ReDim mnuTopic(i).mnu_2(bookindex.chaptercntr(i) - 1)
+         For j = 0 To bookindex.chaptercntr(i) - 1
             With mnuChap(i).mnu_1(j)
-               .mnuPage = New ToolStripMenuItem((j + 1).ToString & ". " & f.chapinfo(i).pageinfo(j).pagename)
+               .mnuPage = New ToolStripMenuItem((j + 1).ToString & ". " & bookindex.chapinfo(i).pageinfo(j).pagename)
                mnuUnit(i).mnuPage.DropDownItems.Add(mnuChap(i).mnu_1(j).mnuPage)
             End With
          Next
       Next
 
       'Topics
-      For unitno = 0 To f.unitcntr - 1
-         For chapno = 0 To f.chaptercntr(unitno) - 1
-            ReDim mnuTopic(unitno).mnu_2(chapno).mnu_1(f.topiccntr(unitno, chapno) - 1)
-            For topicno = 0 To f.topiccntr(unitno, chapno) - 1
+      For unitno = 0 To bookindex.unitcntr - 1
+         For chapno = 0 To bookindex.chaptercntr(unitno) - 1
+            ReDim mnuTopic(unitno).mnu_2(chapno).mnu_1(bookindex.topiccntr(unitno, chapno) - 1)
+            For topicno = 0 To bookindex.topiccntr(unitno, chapno) - 1
                m.unitno = unitno
                m.chapno = chapno
                m.topicno = topicno
                With mnuTopic(unitno).mnu_2(chapno).mnu_1(topicno)
-                  .mnuPage = New ToolStripMenuItem((topicno + 1).ToString & ". " & f.topicinfo(unitno).page2d(chapno).pageinfo(topicno).pagename)
+                  .mnuPage = New ToolStripMenuItem((topicno + 1).ToString & ". " & bookindex.topicinfo(unitno).page2d(chapno).pageinfo(topicno).pagename)
                   mnuChap(unitno).mnu_1(chapno).mnuPage.DropDownItems.Add(mnuTopic(unitno).mnu_2(chapno).mnu_1(topicno).mnuPage)
                   ' Only topic items get a click handler; units and chapters just open submenus.
                   AddHandler mnuTopic(unitno).mnu_2(chapno).mnu_1(topicno).mnuPage.Click, AddressOf indexmenuclickhandler
@@ -725,13 +725,13 @@ L0:
 
       bm = CType(CType(sender, ToolStripMenuItem).Tag, PageId)
 
-      un = f.unitinfo(bm.unitno).pageurl
-      ch = f.chapinfo(bm.unitno).pageinfo(bm.chapno).pageurl
-      tp = f.topicinfo(bm.unitno).page2d(bm.chapno).pageinfo(bm.topicno).pageurl
+      un = bookindex.unitinfo(bm.unitno).pageurl
+      ch = bookindex.chapinfo(bm.unitno).pageinfo(bm.chapno).pageurl
+      tp = bookindex.topicinfo(bm.unitno).page2d(bm.chapno).pageinfo(bm.topicno).pageurl
 
-      ' f.base and the three path parts are joined without a file suffix; loadpage adds the
+      ' bookindex.base and the three path parts are joined without a file suffix; loadpage adds the
       ' suffixes.
-      loadpage(f.base & un & "\" & ch & "\" & tp)
+      loadpage(bookindex.base & un & "\" & ch & "\" & tp)
    End Sub
 
    Public Sub historymenuclickhandler(ByVal sender As Object, ByVal e As EventArgs)
@@ -1016,20 +1016,20 @@ L0:
       searchtext = txtSearch.Text
       resultctr = 0
 
-      For unitno = 0 To f.unitcntr - 1
-         For chapno = 0 To f.chaptercntr(unitno) - 1
-            For topicno = 0 To f.topiccntr(unitno, chapno) - 1
-               tmp = My.Computer.FileSystem.ReadAllText(f.base & f.unitinfo(unitno).pageurl & "/" & f.chapinfo(unitno).pageinfo(chapno).pageurl & "/" & f.topicinfo(unitno).page2d(chapno).pageinfo(topicno).pageurl & ".txt")
+      For unitno = 0 To bookindex.unitcntr - 1
+         For chapno = 0 To bookindex.chaptercntr(unitno) - 1
+            For topicno = 0 To bookindex.topiccntr(unitno, chapno) - 1
+               tmp = My.Computer.FileSystem.ReadAllText(bookindex.base & bookindex.unitinfo(unitno).pageurl & "/" & bookindex.chapinfo(unitno).pageinfo(chapno).pageurl & "/" & bookindex.topicinfo(unitno).page2d(chapno).pageinfo(topicno).pageurl & ".txt")
 
                If tmp.ToLower.Contains(searchtext.ToLower) Then
 
                   ReDim Preserve results(resultctr)
                   With results(resultctr)
-                     .searchname = f.unitinfo(unitno).pagename & " " & f.chapinfo(unitno).pageinfo(chapno).pagename & " " & f.topicinfo(unitno).page2d(chapno).pageinfo(topicno).pagename
+                     .searchname = bookindex.unitinfo(unitno).pagename & " " & bookindex.chapinfo(unitno).pageinfo(chapno).pagename & " " & bookindex.topicinfo(unitno).page2d(chapno).pageinfo(topicno).pagename
                   End With
 
                   With results(resultctr)
-                     .searchurl = f.base & f.unitinfo(unitno).pageurl & "\" & f.chapinfo(unitno).pageinfo(chapno).pageurl & "\" & f.topicinfo(unitno).page2d(chapno).pageinfo(topicno).pageurl
+                     .searchurl = bookindex.base & bookindex.unitinfo(unitno).pageurl & "\" & bookindex.chapinfo(unitno).pageinfo(chapno).pageurl & "\" & bookindex.topicinfo(unitno).page2d(chapno).pageinfo(topicno).pageurl
                   End With
 
                   resultctr += 1
@@ -1100,9 +1100,9 @@ L0:
 
          updatenotes(tmp)
       Else 'Open default pressentation and description
-         wbPres.Navigate(f.base & f.unitinfo(0).pageurl & "\" & f.chapinfo(0).pageinfo(0).pageurl & "\" & f.topicinfo(0).page2d(0).pageinfo(0).pageurl & "Pres.htm")
-         wbDesc.Navigate(f.base & f.unitinfo(0).pageurl & "\" & f.chapinfo(0).pageinfo(0).pageurl & "\" & f.topicinfo(0).page2d(0).pageinfo(0).pageurl & "Desc.htm")
-         updatenotes(f.base & f.unitinfo(0).pageurl & "\" & f.chapinfo(0).pageinfo(0).pageurl & "\" & f.topicinfo(0).page2d(0).pageinfo(0).pageurl)
+         wbPres.Navigate(bookindex.base & bookindex.unitinfo(0).pageurl & "\" & bookindex.chapinfo(0).pageinfo(0).pageurl & "\" & bookindex.topicinfo(0).page2d(0).pageinfo(0).pageurl & "Pres.htm")
+         wbDesc.Navigate(bookindex.base & bookindex.unitinfo(0).pageurl & "\" & bookindex.chapinfo(0).pageinfo(0).pageurl & "\" & bookindex.topicinfo(0).page2d(0).pageinfo(0).pageurl & "Desc.htm")
+         updatenotes(bookindex.base & bookindex.unitinfo(0).pageurl & "\" & bookindex.chapinfo(0).pageinfo(0).pageurl & "\" & bookindex.topicinfo(0).page2d(0).pageinfo(0).pageurl)
 
       End If
 

@@ -1,6 +1,6 @@
 Imports System.Xml
 Module mdControl
-    Public f As FileThing
+    Public bookindex As FileThing
     Public bm_book As BookmarkThing
     Public bm_web As BookmarkThing
     Public notes As NotesThing
