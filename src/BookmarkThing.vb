@@ -11,7 +11,7 @@ Public Class BookmarkThing
         Dim name As String
         Dim url As String
     End Structure
-    Public totalcntr As String
+    Public totalcntr As Integer
     Public bookinfo() As BookMarkInfo
     Public base As String
     Sub New(ByVal parabase As String)

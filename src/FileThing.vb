@@ -36,8 +36,7 @@ Public Class FileThing
     Public topiccntr(7, 15) As Integer
     Sub New(ByVal parabase As String)
         'initialisation
-        base = curbookurl
-        Dim m As String 'url for every unit
+        base = parabase
         Dim j As Integer 'For chapter urls
         Dim k As Integer 'For topic urls
         unitcntr = 0
@@ -97,7 +96,6 @@ Public Class FileThing
         Next
         'now we have urls of whole folder under units like [unit1\folder1, folder2....folder 8], [unit2\folder1, folder2]...
         ' for each chapter get topics
-        Dim n As Integer
         Dim topicurl As String
         For a = 0 To unitcntr - 1
             j = 0

@@ -38,16 +38,14 @@ Public Class frmBookmarks
             mdControl.bmrefer = True
             Me.Close()
         ElseIf e.ColumnIndex = 4 Then
-            Dim flag As Boolean = False
             ' In multi-select mode, a row's Delete button removes every checked row, not only the
             ' clicked one.
             If dgBookmarks.Columns(5).Visible = True Then
 
 
-                Dim i As Double
+                Dim i As Integer
                 For i = 0 To curbm.totalcntr - 1
                     If dgBookmarks.Rows(i).Cells(5).Value = True Then
-                        flag = True
                         ' Grid row i maps to bookinfo(totalcntr - 1 - i).
                         isdeleted(curbm.totalcntr - 1 - i) = True 'the grid lists the bookmarks from the last one
                     Else
@@ -56,9 +54,9 @@ Public Class frmBookmarks
 
                 Next i
 
-                Dim j As Double
+                Dim j As Integer
                 'first fill the contents which are to retained
-                For j = 0 To CType(curbm.totalcntr, Double) - 1
+                For j = 0 To curbm.totalcntr - 1
                     If isdeleted(j) = False Then
                         tmpbm(tmpbmcntr).srno = j
                         tmpbm(tmpbmcntr).name = curbm.bookinfo(j).name
@@ -83,9 +81,9 @@ Public Class frmBookmarks
                 ' clicked row.
                 Array.Clear(isdeleted, 0, isdeleted.Length)
                 isdeleted(curbm.totalcntr - 1 - e.RowIndex) = True
-                Dim j As Double
+                Dim j As Integer
                 'first fill the contents which are to retained
-                For j = 0 To CType(curbm.totalcntr, Double) - 1
+                For j = 0 To curbm.totalcntr - 1
                     If isdeleted(j) = False Then
                         tmpbm(tmpbmcntr).srno = j
                         tmpbm(tmpbmcntr).name = curbm.bookinfo(j).name
@@ -127,18 +125,18 @@ Public Class frmBookmarks
         dgBookmarks.Columns(1).HeaderText = "Bookmark"
         dgBookmarks.Columns(2).HeaderText = "Url"
         dgBookmarks.Columns.Item(2).Visible = False
-        Dim i As Double
+        Dim i As Integer
 
-        For i = 0 To CType(curbm.totalcntr, Double) - 1
+        For i = 0 To curbm.totalcntr - 1
             Dim row() As String = New String(2) {}
             row(0) = (i + 1).ToString
 
             ' The grid lists the newest bookmark first. With totalcntr = 3, grid row 0 shows
             ' bookinfo(2).
-            row(1) = curbm.bookinfo(CType(curbm.totalcntr, Double) - 1 - i).name
+            row(1) = curbm.bookinfo(curbm.totalcntr - 1 - i).name
 
 
-            row(2) = curbm.bookinfo(CType(curbm.totalcntr, Double) - 1 - i).url
+            row(2) = curbm.bookinfo(curbm.totalcntr - 1 - i).url
 
 
             dgBookmarks.Rows.Add(row)
@@ -179,8 +177,8 @@ Public Class frmBookmarks
             writer.WriteStartDocument()
             writer.WriteStartElement("bookmark_list")
             writer.WriteAttributeString("total", curbm.totalcntr.ToString)
-            Dim i As Double
-            For i = 0 To CType(curbm.totalcntr, Double) - 1
+            Dim i As Integer
+            For i = 0 To curbm.totalcntr - 1
                 writer.WriteStartElement("bookmark")
                 ' The file's srno is 1-based, while bookinfo(i).srno in memory is 0-based.
                 writer.WriteAttributeString("srno", (i + 1).ToString)
@@ -195,14 +193,12 @@ Public Class frmBookmarks
     Private Sub cmdDelete_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdDelete.Click
         Dim tmpbmcntr As Integer = 0
 
-        Dim flag As Boolean = False
 
 
-        Dim i As Double
+        Dim i As Integer
         ' This assumes the grid holds exactly totalcntr rows in reversed order.
         For i = 0 To curbm.totalcntr - 1
             If dgBookmarks.Rows(i).Cells(5).Value = True Then
-                flag = True
                 isdeleted(curbm.totalcntr - 1 - i) = True 'the grid lists the bookmarks from the last one
             Else
                 isdeleted(curbm.totalcntr - 1 - i) = False
@@ -210,9 +206,9 @@ Public Class frmBookmarks
 
         Next i
 
-        Dim j As Double
+        Dim j As Integer
         'first fill the contents which are to retained
-        For j = 0 To CType(curbm.totalcntr, Double) - 1
+        For j = 0 To curbm.totalcntr - 1
             If isdeleted(j) = False Then
                 tmpbm(tmpbmcntr).srno = j
                 tmpbm(tmpbmcntr).name = curbm.bookinfo(j).name
@@ -240,11 +236,10 @@ Public Class frmBookmarks
     Public Sub New(ByRef parabm As BookmarkThing)
         curbm = parabm
         InitializeComponent()
-        curbm = parabm
         ' Both arrays are sized to the count when the form opens. Deletions only lower the count,
         ' so indexes stay in range.
-        ReDim isdeleted(CType(curbm.totalcntr, Double) - 1)
-        ReDim tmpbm(CType(curbm.totalcntr, Double) - 1)
+        ReDim isdeleted(curbm.totalcntr - 1)
+        ReDim tmpbm(curbm.totalcntr - 1)
 
     End Sub
 End Class

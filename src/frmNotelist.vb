@@ -132,7 +132,6 @@ Public Class frmNotelist
             noterefer = True
             Me.Close()
         ElseIf e.ColumnIndex = 6 Then ' on selection of delete
-            Dim flag As Boolean = False
             Dim i As Integer
             Dim noteindex As Integer
             Dim tmpindex As Integer
@@ -142,7 +141,6 @@ Public Class frmNotelist
             If dgNotelist.Columns(7).Visible = True Then
                 For i = 0 To notes.totalcntr - 1
                     If dgNotelist.Rows(i).Cells(7).Value = True Then
-                        flag = True
                         ' Maps the grid row back to its note index. With 4 notes, row 1 maps to
                         ' note 2.
                         isdeleted(notes.totalcntr - 1 - i) = True
@@ -217,7 +215,6 @@ Public Class frmNotelist
 
 
     Private Sub cmdDelete_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdDelete.Click
-        Dim flag As Boolean = False
         Dim i As Integer
         Dim noteindex As Integer
         Dim tmpindex As Integer
@@ -227,7 +224,6 @@ Public Class frmNotelist
             ' The checked rows are read here, before the grid is rebuilt. refreshlist replaces the
             ' checkbox column and loses the checks.
             If dgNotelist.Rows(i).Cells(7).Value = True Then
-                flag = True
                 isdeleted(notes.totalcntr - 1 - i) = True
                 My.Computer.FileSystem.DeleteFile(base & "User_data/" & notes.note(notes.totalcntr - 1 - i).noteurl)
             Else

@@ -352,12 +352,10 @@ Public Class frmReader
    End Sub
 
    Private Sub mnuHelp_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuHelp.Click
-      Dim myPdfProcess As System.Diagnostics.Process
-
       ' Any failure starting the PDF, including a missing file, shows this one message.
       On Error GoTo L0
 
-      myPdfProcess = DesktopOpener.Start(My.Settings.InstallFolder & "manual.pdf")
+      DesktopOpener.Start(My.Settings.InstallFolder & "manual.pdf")
       Return
 
 L0:
@@ -880,7 +878,6 @@ L0:
       Dim tmp1 As String
       Dim i As Integer
 
-      tmp1 = tmpip
       tmp1 = tmpip & ".xml"
       Using reader As XmlReader = XmlReader.Create(tmp1)
 

@@ -90,7 +90,6 @@ Public Class frmSpeak
         Me.Width = 0.4 * w
         Me.Top = 0
         Me.Left = 0
-        tbRate.Width = 0.16 * w
         tbRate.Width = 0.15 * w
         tbVolume.Width = 0.15 * w
     End Sub

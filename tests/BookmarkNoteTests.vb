@@ -26,7 +26,7 @@ Public Class BookmarkNoteTests
                                            End Sub)
                 reader.mnuSeebm.PerformClick()
                 Dim saved As New BookmarkThing(curbookurl)
-                Assert.Equal(1, CInt(saved.totalcntr))
+                Assert.Equal(1, saved.totalcntr)
                 Assert.Equal(Topic("Unit1/Chap1/t1"), saved.bookinfo(0).url)
                 Assert.Equal("1.Distance U1:C1:T1", reader.mnuBookmarking.DropDownItems(4).Text)
                 Assert.Equal(5, reader.mnuBookmarking.DropDownItems.Count)
@@ -57,7 +57,7 @@ Public Class BookmarkNoteTests
                                            End Sub)
                 reader.mnuSeebm.PerformClick()
                 Dim saved As New BookmarkThing(curbookurl)
-                Assert.Equal(1, CInt(saved.totalcntr))
+                Assert.Equal(1, saved.totalcntr)
                 Assert.Equal(Topic("Unit1/Chap1/t1"), saved.bookinfo(0).url)
             End Sub)
     End Sub
@@ -70,7 +70,7 @@ Public Class BookmarkNoteTests
                 reader.mnuSeebm.PerformClick()
                 Pump()
                 Assert.Equal("There are no bookmarks for this book, Would you like to create one for this topic?", Messages(0))
-                Assert.Equal(1, CInt(bm_book.totalcntr))
+                Assert.Equal(1, bm_book.totalcntr)
                 Assert.Equal(Topic("Unit1/Chap1/t1"), bm_book.bookinfo(0).url)
             End Sub)
     End Sub
