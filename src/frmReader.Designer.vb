@@ -172,7 +172,7 @@ Partial Class frmReader
         'cmsDesc
         '
         Me.cmsDesc.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.mnuDesccopy, Me.mnuDescspeak})
-        Me.cmsDesc.Name = "cmdDesc"
+        Me.cmsDesc.Name = "cmsDesc"
         Me.cmsDesc.Size = New System.Drawing.Size(155, 48)
         '
         'mnuDesccopy
