@@ -1110,29 +1110,29 @@ L0:
 
    Private Sub savelastpage()
       ' The User_data folder must exist, or XmlWriter.Create throws. Any earlier file is replaced.
-      Using reader As XmlWriter = XmlWriter.Create(curbookurl & "User_data/lastpage.xml")
-         reader.WriteStartDocument()
-         reader.WriteStartElement("lastpage")
-         reader.WriteAttributeString("url", curpage.cururl)
-         reader.WriteEndElement()
+      Using writer As XmlWriter = XmlWriter.Create(curbookurl & "User_data/lastpage.xml")
+         writer.WriteStartDocument()
+         writer.WriteStartElement("lastpage")
+         writer.WriteAttributeString("url", curpage.cururl)
+         writer.WriteEndElement()
       End Using
    End Sub
 
    Private Sub save_settings()
-      Using reader As XmlWriter = XmlWriter.Create(My.Settings.InstallFolder & "User_data/settings.xml")
-         reader.WriteStartDocument()
-         reader.WriteStartElement("settings")
+      Using writer As XmlWriter = XmlWriter.Create(My.Settings.InstallFolder & "User_data/settings.xml")
+         writer.WriteStartDocument()
+         writer.WriteStartElement("settings")
          ' Attribute names must match those that load_settings reads.
-         reader.WriteAttributeString("volume", speakvolume.ToString)
-         reader.WriteAttributeString("rate_of_speak", rateofspeak.ToString)
-         reader.WriteAttributeString("font_name", font_name)
-         reader.WriteAttributeString("font_size", font_size)
+         writer.WriteAttributeString("volume", speakvolume.ToString)
+         writer.WriteAttributeString("rate_of_speak", rateofspeak.ToString)
+         writer.WriteAttributeString("font_name", font_name)
+         writer.WriteAttributeString("font_size", font_size)
          If updatetracker = True Then
-            reader.WriteAttributeString("updatetracker", "yes")
+            writer.WriteAttributeString("updatetracker", "yes")
          Else
-            reader.WriteAttributeString("updatetracker", "no")
+            writer.WriteAttributeString("updatetracker", "no")
          End If
-         reader.WriteEndElement()
+         writer.WriteEndElement()
       End Using
    End Sub
 
@@ -1166,7 +1166,7 @@ L0:
          rateofspeak = 0
          speakvolume = 100
          font_name = "Arial"
-         font_size = ("14")
+         font_size = 14
          updatetracker = True
 
       End If
