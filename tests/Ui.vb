@@ -161,13 +161,14 @@ Module Ui
         End Get
     End Property
 
-    ''' <summary>Opens the catalog and clicks the named button of the book at url.</summary>
+    ''' <summary>Shows the catalog.</summary>
     Public Function OpenCatalog() As frmCatalog
         Dim catalog = Forms.frmCatalog
         catalog.Show()
         Return catalog
     End Function
 
+    ''' <summary>Clicks the button with that text of the book at url in the catalog.</summary>
     Public Sub ClickBook(ByVal catalog As frmCatalog, ByVal url As String, ByVal text As String)
         For Each c As Control In catalog.pnlBook.Controls
             If TypeOf c Is Button AndAlso c.Text = text AndAlso CStr(c.Tag) = url Then CType(c, Button).PerformClick()
