@@ -5,8 +5,8 @@ Imports System.Xml
 
 Public Class frmReader
    ''' <summary>
-   ''' unitno, chapno and topicno are zero-based indexes into bookindex's tables. cururl is the topic base
-   ''' path without a file suffix.
+   ''' unitno, chapno and topicno are zero-based indexes into bookindex's tables. cururl is the
+   ''' topic base path without a file suffix.
    ''' </summary>
    Public Structure PageId
       Public unitno As Integer
@@ -461,8 +461,8 @@ L0:
 
 #Region "Methods"
    ''' <summary>
-   ''' bookindex, bm_book and notes must exist before initmenu, refreshbookmarks and updatenotes read them,
-   ''' so this runs first in New.
+   ''' bookindex, bm_book and notes must exist before initmenu, refreshbookmarks and updatenotes
+   ''' read them, so this runs first in New.
    ''' </summary>
    Private Sub initval()
       historycntr = 0
