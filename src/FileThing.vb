@@ -73,26 +73,24 @@ Public Class FileThing
         End Using
         
         For c = 0 To unitcntr - 1
-            If True Then
-                ' Reset for each unit so that its chapters fill from slot 0.
-                k = 0
-                ' A unit url is a folder name relative to base, joined with a backslash.
-                Using topicreader As XmlReader = XmlReader.Create(base & unitinfo(c).pageurl & "\Chapter_Index.xml")
-                    Do While (topicreader.Read())
-                        If topicreader.IsStartElement() Then
-                            If topicreader.Name = "chapter_list" Then
-                                chaptercntr(c) = Integer.Parse(topicreader("total"))
-                                ReDim chapinfo(c).pageinfo(chaptercntr(c) - 1)
-                                ReDim topicinfo(c).page2d(chaptercntr(c) - 1)
-                            ElseIf topicreader.Name = "chapter" Then
-                                chapinfo(c).pageinfo(k).pageurl = topicreader("url")
-                                chapinfo(c).pageinfo(k).pagename = topicreader("name")
-                                k = k + 1
-                            End If
+            ' Reset for each unit so that its chapters fill from slot 0.
+            k = 0
+            ' A unit url is a folder name relative to base, joined with a backslash.
+            Using topicreader As XmlReader = XmlReader.Create(base & unitinfo(c).pageurl & "\Chapter_Index.xml")
+                Do While (topicreader.Read())
+                    If topicreader.IsStartElement() Then
+                        If topicreader.Name = "chapter_list" Then
+                            chaptercntr(c) = Integer.Parse(topicreader("total"))
+                            ReDim chapinfo(c).pageinfo(chaptercntr(c) - 1)
+                            ReDim topicinfo(c).page2d(chaptercntr(c) - 1)
+                        ElseIf topicreader.Name = "chapter" Then
+                            chapinfo(c).pageinfo(k).pageurl = topicreader("url")
+                            chapinfo(c).pageinfo(k).pagename = topicreader("name")
+                            k = k + 1
                         End If
-                    Loop
-                End Using
-            End If
+                    End If
+                Loop
+            End Using
         Next
         'now we have urls of whole folder under units like [unit1\folder1, folder2....folder 8], [unit2\folder1, folder2]...
         ' for each chapter get topics
