@@ -37,8 +37,8 @@ Public Class FileThing
     Sub New(ByVal parabase As String)
         'initialisation
         base = parabase
-        Dim j As Integer 'For chapter urls
-        Dim k As Integer 'For topic urls
+        Dim j As Integer 'For unit and topic urls
+        Dim k As Integer 'For chapter urls
         unitcntr = 0
         
         For a = 0 To 5
@@ -51,21 +51,21 @@ Public Class FileThing
         Next
 
         
-        'second level: for chapters
-        Using chapreader As XmlReader = XmlReader.Create(base & "Unit_Index.xml")
-            Do While (chapreader.Read())
-                If chapreader.IsStartElement() Then
+        'first level: for units
+        Using unitreader As XmlReader = XmlReader.Create(base & "Unit_Index.xml")
+            Do While (unitreader.Read())
+                If unitreader.IsStartElement() Then
                     ' The total attribute must come before the unit elements. It sizes the three
                     ' unit-indexed arrays together, so they stay the same length.
-                    If chapreader.Name = "unit_list" Then
-                        unitcntr = Integer.Parse(chapreader("total"))
+                    If unitreader.Name = "unit_list" Then
+                        unitcntr = Integer.Parse(unitreader("total"))
                         ReDim unitinfo(unitcntr - 1)
                         ReDim chapinfo(unitcntr - 1)
                         ReDim topicinfo(unitcntr - 1)
-                    ElseIf chapreader.Name = "unit" Then
+                    ElseIf unitreader.Name = "unit" Then
                         ' j starts at 0 as a local Integer and counts units in document order.
-                        unitinfo(j).pageurl = chapreader("url")
-                        unitinfo(j).pagename = chapreader("name")
+                        unitinfo(j).pageurl = unitreader("url")
+                        unitinfo(j).pagename = unitreader("name")
                         j = j + 1
                     End If
                 End If
@@ -76,16 +76,16 @@ Public Class FileThing
             ' Reset for each unit so that its chapters fill from slot 0.
             k = 0
             ' A unit url is a folder name relative to base, joined with a backslash.
-            Using topicreader As XmlReader = XmlReader.Create(base & unitinfo(c).pageurl & "\Chapter_Index.xml")
-                Do While (topicreader.Read())
-                    If topicreader.IsStartElement() Then
-                        If topicreader.Name = "chapter_list" Then
-                            chaptercntr(c) = Integer.Parse(topicreader("total"))
+            Using chapreader As XmlReader = XmlReader.Create(base & unitinfo(c).pageurl & "\Chapter_Index.xml")
+                Do While (chapreader.Read())
+                    If chapreader.IsStartElement() Then
+                        If chapreader.Name = "chapter_list" Then
+                            chaptercntr(c) = Integer.Parse(chapreader("total"))
                             ReDim chapinfo(c).pageinfo(chaptercntr(c) - 1)
                             ReDim topicinfo(c).page2d(chaptercntr(c) - 1)
-                        ElseIf topicreader.Name = "chapter" Then
-                            chapinfo(c).pageinfo(k).pageurl = topicreader("url")
-                            chapinfo(c).pageinfo(k).pagename = topicreader("name")
+                        ElseIf chapreader.Name = "chapter" Then
+                            chapinfo(c).pageinfo(k).pageurl = chapreader("url")
+                            chapinfo(c).pageinfo(k).pagename = chapreader("name")
                             k = k + 1
                         End If
                     End If
