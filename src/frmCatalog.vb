@@ -127,10 +127,10 @@ Public Class frmCatalog
 
     End Sub
     Private Sub readpdf(ByVal sender As Object, ByVal e As EventArgs)
-        Dim bookno As String = sender.Tag
+        Dim bookurl As String = sender.Tag
         ' Any error from DesktopOpener.Start ends in the same message, including a missing PDF file.
         On Error GoTo notfound
-        DesktopOpener.Start(My.Settings.InstallFolder & "Content/" + bookno + ".pdf")
+        DesktopOpener.Start(My.Settings.InstallFolder & "Content/" + bookurl + ".pdf")
         Exit Sub
 notfound:
         MsgBox("Please install a pdf reader and retry")

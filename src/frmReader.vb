@@ -718,14 +718,14 @@ L0:
    End Sub
 
    Public Sub indexmenuclickhandler(ByVal sender As Object, ByVal e As EventArgs)
-      Dim bm As PageId
+      Dim page As PageId
       Dim ch, tp, un As String
 
-      bm = CType(CType(sender, ToolStripMenuItem).Tag, PageId)
+      page = CType(CType(sender, ToolStripMenuItem).Tag, PageId)
 
-      un = bookindex.unitinfo(bm.unitno).pageurl
-      ch = bookindex.chapinfo(bm.unitno).pageinfo(bm.chapno).pageurl
-      tp = bookindex.topicinfo(bm.unitno).page2d(bm.chapno).pageinfo(bm.topicno).pageurl
+      un = bookindex.unitinfo(page.unitno).pageurl
+      ch = bookindex.chapinfo(page.unitno).pageinfo(page.chapno).pageurl
+      tp = bookindex.topicinfo(page.unitno).page2d(page.chapno).pageinfo(page.topicno).pageurl
 
       ' bookindex.base and the three path parts are joined without a file suffix; loadpage adds the
       ' suffixes.
