@@ -674,10 +674,10 @@ L0:
    ''' Show returns at once, so a saved note is handled later in notesformclosed.
    ''' </summary>
    Public Sub notesclickhandler(ByVal sender As Object, ByVal e As EventArgs)
-      Dim i As Notetaginfo
+      Dim clicked As Notetaginfo
 
-      i = CType(CType(sender, ToolStripMenuItem).Tag, Notetaginfo)
-      notesform = New frmNotes(i.nurl, i.name, curbookurl)
+      clicked = CType(CType(sender, ToolStripMenuItem).Tag, Notetaginfo)
+      notesform = New frmNotes(clicked.nurl, clicked.name, curbookurl)
       AddHandler notesform.FormClosed, AddressOf notesformclosed
       notesform.Show()
 
