@@ -23,6 +23,7 @@ Module Ui
         Environment.SetEnvironmentVariable("MONO_BROWSER_ENGINE", "webkit")
         Dim ready As New ManualResetEvent(False)
         uiThread = New Thread(Sub()
+                                  OpenDisplay()
                                   host = New Form()
                                   Dim handle = host.Handle
                                   Dim watch As New System.Windows.Forms.Timer With {.Interval = 50}
@@ -34,7 +35,23 @@ Module Ui
         uiThread.SetApartmentState(ApartmentState.STA)
         uiThread.IsBackground = True
         uiThread.Start()
-        ready.WaitOne()
+        If Not ready.WaitOne(TimeSpan.FromMinutes(1)) Then Throw New Exception("The forms' thread did not start.")
+    End Sub
+
+    ''' <summary>
+    ''' Connects Mono's X11 driver to the display before the first form. Now and then its first
+    ''' connection fails, and a failed one would break every form of the run, so it tries again.
+    ''' </summary>
+    Private Sub OpenDisplay()
+        Dim driver = GetType(Form).Assembly.GetType("System.Windows.Forms.XplatUIX11").GetMethod("GetInstance", BindingFlags.Public Or BindingFlags.Static)
+        For attempt = 1 To 10
+            Try
+                driver.Invoke(Nothing, Nothing)
+                Return
+            Catch ex As TargetInvocationException When attempt < 10
+                Thread.Sleep(100)
+            End Try
+        Next
     End Sub
 
     ''' <summary>
